@@ -10,6 +10,7 @@ Public Class ProgramTests
         For Each arg In args
             info.ArgumentList.Add(arg)
         Next
+        info.Environment("PATH") = IO.Path.Combine(Root, "stubs") & ":" & info.Environment("PATH")
         Return Process.Start(info)
     End Function
 
@@ -32,5 +33,17 @@ Public Class ProgramTests
             Assert.True(p.HasExited)
             Assert.Equal(0, p.ExitCode)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub LaunchDeskPropOpensTheThemeUnderAQuotedFolderSplitAtSpaces()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & " themes/")
+        IO.Directory.CreateDirectory(folder & "LDN Theme")
+        IO.File.WriteAllText(folder & "LDN Theme/ldn.theme", "")
+        Dim halves = folder.Split(" "c)
+        Using p = StartMono("002_LaunchDeskProp/src/bin/Debug/net48/LaunchDeskProp.exe", Chr(34) & halves(0), halves(1) & Chr(34))
+            Assert.Equal("OpenTheme: " & folder & "LDN Theme/ldn.theme", p.StandardOutput.ReadToEnd().Trim())
+        End Using
+        IO.Directory.Delete(folder, True)
     End Sub
 End Class
