@@ -3,13 +3,13 @@ Option Explicit On
 Module Module1
     Public Sub Main(ByVal CmdArgs() As String)
         Dim CmdLine As String
-        Dim ValOne As Integer
+        Dim ArgIndex As Integer
         CmdLine = ""
         ' Rejoins arguments that were split at spaces, so a folder path containing spaces
         ' survives.
-        For ValOne = 0 To UBound(CmdArgs)
-            CmdLine = CmdLine & CmdArgs(ValOne) & " "
-        Next ValOne
+        For ArgIndex = 0 To UBound(CmdArgs)
+            CmdLine = CmdLine & CmdArgs(ArgIndex) & " "
+        Next ArgIndex
         CmdLine = CmdLine.Trim(" ")
         ' The path is requoted below and must end with a backslash.
         CmdLine = CmdLine.Replace(Chr(34), "")
